@@ -87,12 +87,7 @@ Partial Public Class EC20Diagnostics
 
 #Region "EC-20 Timing (Must be Converted to 400Hz from 100Hz)"
 
-    ''' <summary>
-    ''' timeGetTime returns milliseconds since Windows started. It wraps to zero after about 49.7
-    ''' days, so an elapsed time taken across a wrap comes out wrong unless it is corrected.
-    ''' </summary>
     Private Declare Function EscapeCommFunction& Lib "kernel32" (ByVal nCid&, ByVal nFunc&)
-    Private Declare Function timeGetTime& Lib "winmm.dll" ()
 
 #End Region
 
