@@ -145,6 +145,7 @@ Partial Class EC20Diagnostics
         Me.DataLogLabel = New System.Windows.Forms.Label()
         Me.CommLabel = New System.Windows.Forms.Label()
         Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
+        Me.CommTimer = New System.Windows.Forms.Timer(Me.components)
         Me.MenuStrip1.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
@@ -1542,7 +1543,7 @@ Partial Class EC20Diagnostics
         Me.DataLogLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DataLogLabel.Location = New System.Drawing.Point(13, 55)
         Me.DataLogLabel.Name = "DataLogLabel"
-        Me.DataLogLabel.Padding = New System.Windows.Forms.Padding(3, 3, 3, 3)
+        Me.DataLogLabel.Padding = New System.Windows.Forms.Padding(3, 0, 3, 0)
         Me.DataLogLabel.Size = New System.Drawing.Size(150, 20)
         Me.DataLogLabel.TabIndex = 14
         Me.DataLogLabel.Text = "DATA LOGGING"
@@ -1555,7 +1556,7 @@ Partial Class EC20Diagnostics
         Me.CommLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CommLabel.Location = New System.Drawing.Point(14, 24)
         Me.CommLabel.Name = "CommLabel"
-        Me.CommLabel.Padding = New System.Windows.Forms.Padding(3, 3, 3, 3)
+        Me.CommLabel.Padding = New System.Windows.Forms.Padding(3, 0, 3, 0)
         Me.CommLabel.Size = New System.Drawing.Size(150, 20)
         Me.CommLabel.TabIndex = 13
         Me.CommLabel.Text = "COMMUNICATION"
@@ -1565,6 +1566,10 @@ Partial Class EC20Diagnostics
         '
         Me.SerialPort1.BaudRate = 38400
         Me.SerialPort1.ReceivedBytesThreshold = 6
+        '
+        'CommTimer
+        '
+        Me.CommTimer.Interval = 100
         '
         'EC20Diagnostics
         '

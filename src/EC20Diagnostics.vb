@@ -269,6 +269,7 @@ Partial Public Class EC20Diagnostics
     ''' marshal through Invoke or BeginInvoke before touching any control on this form.
     ''' </summary>
     Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents CommTimer As System.Windows.Forms.Timer
     Friend WithEvents Label30 As System.Windows.Forms.Label
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
 

@@ -25,7 +25,7 @@ Partial Public Class EC20Diagnostics
 
     End Function
 
-    Private Sub btnDevInstanceWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDevInstanceWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDevInstanceWrite.Click
         ' The gate is an exact, case-sensitive match on the displayed state text.
         If (EngineState.Text <> "Idle") Then
             MsgBox("Engine Control must be in the Idle State to Change the Device Instance.")
@@ -55,7 +55,7 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub btnECUSerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnECUSerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnECUSerWrite.Click
         If (EngineState.Text <> "Idle") Then
             MsgBox("Engine Control must be in the Idle State to Change the ECU Serial Number.")
 
@@ -78,7 +78,7 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub btnRem1SerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRem1SerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRem1SerWrite.Click
         If (EngineState.Text <> "Idle") Then
             MsgBox("Engine Control must be in the Idle State to Change the Remote #1 Serial Number.")
 
@@ -101,7 +101,7 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub btnRem2SerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRem2SerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRem2SerWrite.Click
         If (EngineState.Text <> "Idle") Then
             MsgBox("Engine Control must be in the Idle State to Change the Remote #2 Serial Number.")
 
@@ -124,7 +124,7 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub btnRem3SerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRem3SerWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRem3SerWrite.Click
         If (EngineState.Text <> "Idle") Then
             MsgBox("Engine Control must be in the Idle State to Change the Remote #3 Serial Number.")
 
@@ -147,7 +147,7 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         ' The voltage configuration window opens only while the engine is idle.
         If (EngineState.Text <> "Idle") Then
             MsgBox("Engine Control must be in the Idle State to change the AC Configuration")
@@ -158,7 +158,7 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub Option12VDC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Option12VDC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Option12VDC.CheckedChanged
         ' CheckedChanged fires on both radio buttons when the selection moves; this test makes
         ' only the newly checked one send.
         If Option12VDC.Checked Then
@@ -172,7 +172,7 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub Option24VDC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Option24VDC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Option24VDC.CheckedChanged
         If Option24VDC.Checked Then
             If (outgoing_command_waiting = 0) Then
                 outgoing_command_type = &H9F
@@ -183,15 +183,15 @@ Partial Public Class EC20Diagnostics
         End If
     End Sub
 
-    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         About.Show()
     End Sub
 
-    Private Sub UsingTheMonitorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UsingTheMonitorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsingTheMonitorToolStripMenuItem.Click
         frmUserHelp.Show()
     End Sub
 
-    Private Sub StartLoggingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StartLoggingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartLoggingToolStripMenuItem.Click
         SaveCommonDialog.Title = "EC20 Data Log"
         SaveCommonDialog.Filter = "All Files (*.*)|*.*|Comma Delimited Files (*.csv)|*.csv"
         SaveCommonDialog.FilterIndex = 2
@@ -248,7 +248,7 @@ CancelPressed:
 
     End Sub
 
-    Private Sub FinishLoggingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FinishLoggingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinishLoggingToolStripMenuItem.Click
         ' Cleared before file 3 is closed, so the flag never reports recording while the file is
         ' shut.
         RecordData = False
@@ -261,7 +261,7 @@ CancelPressed:
         ToolStripStatusLabel1.Text = "Click Finish Comm... to Close the COM Port"
     End Sub
 
-    Private Sub FinishCommToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FinishCommToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinishCommToolStripMenuItem.Click
         ' The port is not closed here; closing is requested through ClosePort.
         Me.ClosePort = True
         Me.DetectCOMPortToolStripMenuItem.Enabled = True
@@ -269,7 +269,88 @@ CancelPressed:
         Me.StartLoggingToolStripMenuItem.Enabled = False
     End Sub
 
-    Private Sub DetectCOMPortToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EC20Diagnostics_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The window opens ready to connect: the ports that Detect COM Port lists, nothing logging.
+        ListBox1.Items.AddRange(My.Computer.Ports.SerialPortNames.ToArray())
+        FinishLoggingToolStripMenuItem.Enabled = False
+        DataLogLabel.ForeColor = Color.Red
+        DataLogLabel.Text = "NOT DATA LOGGING"
+        ShowCommunication(False)
+    End Sub
+
+    Private Sub EC20Diagnostics_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ' Nothing is left open: a log being recorded is closed as Finish Logging does, then the port.
+        If RecordData Then
+            RecordData = False
+            FileClose(3)
+        End If
+        If SerialPort1.IsOpen Then SerialPort1.Close()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub StartCommToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartCommToolStripMenuItem.Click
+        If ListBox1.SelectedItem Is Nothing Then
+            MsgBox("Please Select a COM Port in the Active COM Ports Box.")
+            Exit Sub
+        End If
+        Try
+            SerialPort1.PortName = ListBox1.SelectedItem
+            ' With the default ASCII every byte above 127 that CommTick sends would go out as '?'.
+            SerialPort1.Encoding = newCode
+            SerialPort1.Open()
+        Catch ex As Exception
+            MsgBox("Unable to Open " & ListBox1.SelectedItem & ": " & ex.Message)
+            Exit Sub
+        End Try
+        ' Cleared so that a new connection does not close at once.
+        ClosePort = False
+        CommCount = 0
+        ShowCommunication(True)
+        ToolStripStatusLabel1.Text = "Communicating on " & SerialPort1.PortName & ". Click Finish Comm... to Close the COM Port"
+        CommTimer.Start()
+    End Sub
+
+    Private Sub CommTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommTimer.Tick
+        ' ClosePort is set by the timeout, Finish Comm and a wrong firmware version.
+        If ClosePort Then
+            CommTimer.Stop()
+            SerialPort1.Close()
+            ShowCommunication(False)
+        Else
+            CommTick()
+        End If
+    End Sub
+
+    Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
+        ' Each message is 6 bytes: id, four data bytes low first, and one more byte.
+        Do While SerialPort1.BytesToRead >= 6
+            Dim message(5) As Byte
+            SerialPort1.Read(message, 0, 6)
+            sDataReceived(message)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Enables the controls that work only while communicating, or returns the window to its state
+    ''' before Start Comm.
+    ''' </summary>
+    Private Sub ShowCommunication(ByVal comm As Boolean)
+        For Each control As Control In New Control() {Command1, Option12VDC, Option24VDC, txtWriteDeviceInstance, txtNewECUSerialNum, txtNewRem1SerialNum, txtNewRem2SerialNum, txtNewRem3SerialNum, btnDevInstanceWrite, btnECUSerWrite, btnRem1SerWrite, btnRem2SerWrite, btnRem3SerWrite}
+            control.Enabled = comm
+        Next
+        Label25.Visible = comm
+        Label26.Visible = comm
+        StartLoggingToolStripMenuItem.Enabled = comm
+        DetectCOMPortToolStripMenuItem.Enabled = Not comm
+        StartCommToolStripMenuItem.Enabled = Not comm
+        CommLabel.ForeColor = If(comm, Color.Green, Color.Red)
+        CommLabel.Text = If(comm, "COMMUNICATION", "NO COMMUNICATION")
+    End Sub
+
+    Private Sub DetectCOMPortToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetectCOMPortToolStripMenuItem.Click
         ListBox1.Items.Clear()
         ' Only lists the port names the system reports; none is opened here.
         For Each sp As String In My.Computer.Ports.SerialPortNames
