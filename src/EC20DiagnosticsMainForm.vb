@@ -202,7 +202,8 @@ Partial Public Class EC20Diagnostics
         ' CancelPressed.
         On Error GoTo CancelPressed
 
-        SaveCommonDialog.ShowDialog()
+        ' Cancel starts no log: the dialog raises no error for it and keeps its FileName.
+        If SaveCommonDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If (SaveCommonDialog.FileName <> "") Then
 
@@ -222,7 +223,7 @@ Partial Public Class EC20Diagnostics
             WriteLine(3, " ")
 
             'Data Log Headings
-            If ((txtPartNum.Text = "54476" And txtMajorRev.Text = "B")) Then
+            If ((txtPartNum.Text = "54476" And txtMajorRev.Text = "B") Or txtPartNum.Text = "55850") Then
                 WriteLine(3, "Time (ms)", "Speed (rpm)", "PWM Duty (%)", "Battery Voltage (Vdc)", "Oil Pressure (psi)", "Engine Temperature (C)", "Air Temperature (C)", "Engine State", "Glow Plug State", "Fault State", "Phase A Voltage (Vac)", "Phase B Voltage (Vac)", "Phase C Voltage (Vac)", "ECU Network Address", "Remote 1 Net. Address", "Remote 2 Net. Address", "Remote 3 Net. Address", "Device Instance", "Network Comm. State", "Warning State")
             ElseIf ((txtPartNum.Text = "54476" And txtMajorRev.Text = "A") Or txtPartNum.Text = "54475") Then
                 WriteLine(3, "Time (ms)", "Speed (rpm)", "PWM Duty (%)", "Battery Voltage (Vdc)", "Oil Pressure (psi)", "Engine Temperature (C)", "Air Temperature (C)", "Engine State", "Glow Plug State", "Fault State", "Phase A Voltage (Vac)", "Phase B Voltage (Vac)", "Phase C Voltage (Vac)")
