@@ -31,7 +31,7 @@ Partial Class frmUserHelp
         Me.txtSteps.ReadOnly = True
         Me.txtSteps.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtSteps.Size = New System.Drawing.Size(460, 300)
-        Me.txtSteps.TabIndex = 0
+        Me.txtSteps.TabIndex = 1
         Me.txtSteps.Lines = New String() { _
             "1. Plug the communications cable into an available USB port of the computer.", _
             "2. Communication > Detect COM Port lists the active COM ports in the Communication Status box.", _
@@ -46,7 +46,7 @@ Partial Class frmUserHelp
         Me.cmdClose.Location = New System.Drawing.Point(397, 325)
         Me.cmdClose.Name = "cmdClose"
         Me.cmdClose.Size = New System.Drawing.Size(75, 23)
-        Me.cmdClose.TabIndex = 1
+        Me.cmdClose.TabIndex = 0
         Me.cmdClose.Text = "Close"
         Me.cmdClose.UseVisualStyleBackColor = True
         '

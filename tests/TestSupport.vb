@@ -129,5 +129,6 @@ Friend Class StandIn
     Public Sub Dispose() Implements IDisposable.Dispose
         socat.Kill()
         socat.WaitForExit()
+        File.Delete(Port)
     End Sub
 End Class
