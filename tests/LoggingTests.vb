@@ -8,6 +8,18 @@ Public Class LoggingTests
         Return Messages(Sub() window.StartLoggingToolStripMenuItem.PerformClick(), SaveDialogAnswer(window.SaveCommonDialog, fileName))
     End Function
 
+    ''' <summary>
+    ''' Lets the window poll until the poll has started count cycles.
+    ''' </summary>
+    Private Shared Sub WaitForPollCycles(window As EC20Diagnostics, count As Integer)
+        Dim started = 0, last = window.SerialIndex
+        Assert.True(WaitFor(Function()
+                                If window.SerialIndex = 1 And last <> 1 Then started += 1
+                                last = window.SerialIndex
+                                Return started >= count
+                            End Function, 20))
+    End Sub
+
     <Fact>
     Public Sub StartLoggingWritesTheHeaderThenARowEachPollCycle()
         Using New StandIn()
@@ -20,7 +32,7 @@ Public Class LoggingTests
             Assert.Equal("DATA LOGGING", window.DataLogLabel.Text)
             Assert.Equal(Drawing.Color.Green, window.DataLogLabel.ForeColor)
             Assert.True(window.FinishLoggingToolStripMenuItem.Enabled)
-            WaitFor(Function() False, 8)
+            WaitForPollCycles(window, 3)
             window.FinishLoggingToolStripMenuItem.PerformClick()
             Assert.Equal("NOT DATA LOGGING", window.DataLogLabel.Text)
 
@@ -31,7 +43,7 @@ Public Class LoggingTests
             Assert.Equal(20, lines(8).Split(","c).Length)
             Assert.StartsWith("""Time (ms)"",""Speed (rpm)""", lines(8))
             Dim rows = lines.Skip(9).Select(Function(line) line.Split(","c)).ToList()
-            Assert.InRange(rows.Count, 2, 3)
+            Assert.InRange(rows.Count, 2, 4)
             Assert.All(rows, Sub(row) Assert.Equal({"""1800""", """Idle""", """SYNC COMPLETE""", """Normal State"""}, {row(1), row(7), row(18), row(19)}))
             Assert.True(CLng(rows(0)(0)) >= 0 And CLng(rows(1)(0)) > CLng(rows(0)(0)))
         End Using
@@ -76,7 +88,7 @@ Public Class LoggingTests
             Assert.True(WaitFor(Function() window.txtPartNum.Text <> "", 10))
             Dim log = NewLogPath()
             Assert.Empty(StartLogging(window, log))
-            WaitFor(Function() False, 4.5)
+            WaitForPollCycles(window, 2)
 
             window.ExitToolStripMenuItem.PerformClick()
 
