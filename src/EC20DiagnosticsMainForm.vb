@@ -306,9 +306,10 @@ CancelPressed:
             MsgBox("Unable to Open " & ListBox1.SelectedItem & ": " & ex.Message)
             Exit Sub
         End Try
-        ' Cleared so that a new connection does not close at once.
+        ' Cleared so that a new connection does not close at once, and its firmware is checked again.
         ClosePort = False
         CommCount = 0
+        VersionChecked = 0
         ShowCommunication(True)
         ToolStripStatusLabel1.Text = "Communicating on " & SerialPort1.PortName & ". Click Finish Comm... to Close the COM Port"
         CommTimer.Start()
@@ -320,6 +321,7 @@ CancelPressed:
             CommTimer.Stop()
             SerialPort1.Close()
             ShowCommunication(False)
+            ToolStripStatusLabel1.Text = ""
         Else
             CommTick()
         End If

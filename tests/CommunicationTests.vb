@@ -74,8 +74,14 @@ Public Class CommunicationTests
 
     <Fact>
     Public Sub AnotherFirmwareVersionClosesThePort()
+        Dim window = MainWindow()
+        Using New StandIn()
+            StartComm(window, StandIn.Port)
+            Assert.True(WaitFor(Function() window.VersionChecked = 1, 10))
+            window.FinishCommToolStripMenuItem.PerformClick()
+            Assert.True(WaitFor(Function() Not window.SerialPort1.IsOpen, 1))
+        End Using
         Using New StandIn({"175 95"})
-            Dim window = MainWindow()
             Dim shown = Messages(Sub()
                                      StartComm(window, StandIn.Port)
                                      WaitFor(Function() Not window.SerialPort1.IsOpen, 5)
@@ -101,6 +107,7 @@ Public Class CommunicationTests
             Assert.True(WaitFor(Function() Not window.SerialPort1.IsOpen, 1))
             Assert.False(window.CommTimer.Enabled)
             Assert.Equal("NO COMMUNICATION", window.CommLabel.Text)
+            Assert.Equal("", window.ToolStripStatusLabel1.Text)
         End Using
     End Sub
 
