@@ -25,6 +25,8 @@ Namespace Global.System.IO.Ports
 
         ' A blocked read would keep a closed port open, so the reader waits in poll for 100 ms at a time.
         Private Declare Function poll Lib "libc" (ByRef fds As PollFd, ByVal nfds As ULong, ByVal timeout As Integer) As Integer
+        ' A pseudo-terminal keeps what was sent while the port was closed; a port opens with none of it.
+        Private Declare Function tcflush Lib "libc" (ByVal fd As Integer, ByVal queue As Integer) As Integer
 
         Private stream As FileStream
         Private ReadOnly received As New Global.System.Collections.Generic.Queue(Of Byte)
@@ -58,6 +60,7 @@ Namespace Global.System.IO.Ports
             If stream IsNot Nothing Then Throw New InvalidOperationException("The port is already open.")
             received.Clear()
             stream = New FileStream(PortName, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+            tcflush(stream.SafeFileHandle.DangerousGetHandle().ToInt32(), 0)
             Dim reader As New Global.System.Threading.Thread(AddressOf ReadLoop)
             reader.IsBackground = True
             reader.Start(stream)
