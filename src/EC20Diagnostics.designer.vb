@@ -231,7 +231,7 @@ Partial Class EC20Diagnostics
         'FinishLoggingToolStripMenuItem
         '
         Me.FinishLoggingToolStripMenuItem.Name = "FinishLoggingToolStripMenuItem"
-        Me.FinishLoggingToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.FinishLoggingToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) Or System.Windows.Forms.Keys.L), System.Windows.Forms.Keys)
         Me.FinishLoggingToolStripMenuItem.Size = New System.Drawing.Size(194, 22)
         Me.FinishLoggingToolStripMenuItem.Text = "Finish Logging"
         '

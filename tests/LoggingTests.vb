@@ -67,6 +67,22 @@ Public Class LoggingTests
     End Sub
 
     <Fact>
+    Public Sub FinishLoggingAndFinishCommEachHaveTheirOwnShortcutKey()
+        Dim window = MainWindow()
+        window.StartLoggingToolStripMenuItem.Enabled = True
+        Assert.Empty(StartLogging(window, NewLogPath()))
+
+        Press(window, window.FinishCommToolStripMenuItem.ShortcutKeys)
+        Assert.True(window.ClosePort)
+        Assert.Equal("DATA LOGGING", window.DataLogLabel.Text)
+
+        window.ClosePort = False
+        Press(window, window.FinishLoggingToolStripMenuItem.ShortcutKeys)
+        Assert.Equal("NOT DATA LOGGING", window.DataLogLabel.Text)
+        Assert.False(window.ClosePort)
+    End Sub
+
+    <Fact>
     Public Sub CancellingTheFileDialogStartsNoLog()
         Dim window = MainWindow()
         window.StartLoggingToolStripMenuItem.Enabled = True

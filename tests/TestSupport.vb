@@ -93,6 +93,14 @@ Friend Module TestSupport
     End Sub
 
     ''' <summary>
+    ''' Presses keys in the window, as the keyboard hands a key that its controls do not take on to it.
+    ''' </summary>
+    Friend Sub Press(window As Form, keys As Keys)
+        Dim message = Windows.Forms.Message.Create(window.Handle, &H100, CType(keys And Keys.KeyCode, IntPtr), IntPtr.Zero)
+        GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(window, New Object() {message, keys})
+    End Sub
+
+    ''' <summary>
     ''' Selects the port in the window's list and clicks Start Comm, as a user would.
     ''' </summary>
     Friend Sub StartComm(window As EC20Diagnostics, port As String)
