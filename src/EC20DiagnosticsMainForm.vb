@@ -33,7 +33,7 @@ Partial Public Class EC20Diagnostics
         ElseIf (txtWriteDeviceInstance.Text = "") Then
             MsgBox("Please Enter a Numeric Value to Change the Device Instance Number.")
 
-        ElseIf Not IsNumeric(txtWriteDeviceInstance.Text) Then
+        ElseIf Not IsNumeric(txtWriteDeviceInstance.Text) OrElse Val(txtWriteDeviceInstance.Text) < 0 OrElse Val(txtWriteDeviceInstance.Text) > 65535 Then
             MsgBox("Please Enter a Numeric Value to Change the Device Instance Number.")
             txtWriteDeviceInstance.Text = ""
 
@@ -41,9 +41,8 @@ Partial Public Class EC20Diagnostics
             If (outgoing_command_waiting = 0) Then
                 outgoing_command_type = &H89
                 outgoing_command_num_bytes = 2
-                ' Low byte first: 1000 gives 232 here and 3 in the next byte. Values must be 0 to
-                ' 65535; a larger or negative number cannot fit a Byte and throws
-                ' OverflowException.
+                ' Low byte first: 1000 gives 232 here and 3 in the next byte. Values outside 0 to
+                ' 65535, which cannot fit two bytes, are refused above.
                 outgoing_command_bytes(1) = Val(txtWriteDeviceInstance.Text) Mod 256
                 outgoing_command_bytes(2) = Val(txtWriteDeviceInstance.Text) \ 256
                 ' Set last so the command is marked ready only after its type, length and bytes
@@ -62,7 +61,7 @@ Partial Public Class EC20Diagnostics
         ElseIf (txtNewECUSerialNum.Text = "") Then
             MsgBox("Please Enter a Numeric Value to Change the ECU Serial Number.")
 
-        ElseIf Not IsNumeric(txtNewECUSerialNum.Text) Then
+        ElseIf Not IsNumeric(txtNewECUSerialNum.Text) OrElse Val(txtNewECUSerialNum.Text) < 0 OrElse Val(txtNewECUSerialNum.Text) > 65535 Then
             MsgBox("Please Enter a Numeric Value to Change the ECU Serial Number.")
             txtNewECUSerialNum.Text = ""
 
@@ -85,7 +84,7 @@ Partial Public Class EC20Diagnostics
         ElseIf (txtNewRem1SerialNum.Text = "") Then
             MsgBox("Please Enter a Numeric Value to Change the Remote #1 Serial Number.")
 
-        ElseIf Not IsNumeric(txtNewRem1SerialNum.Text) Then
+        ElseIf Not IsNumeric(txtNewRem1SerialNum.Text) OrElse Val(txtNewRem1SerialNum.Text) < 0 OrElse Val(txtNewRem1SerialNum.Text) > 65535 Then
             MsgBox("Please Enter a Numeric Value to Change the Remote #1 Serial Number.")
             txtNewRem1SerialNum.Text = ""
 
@@ -108,7 +107,7 @@ Partial Public Class EC20Diagnostics
         ElseIf (txtNewRem2SerialNum.Text = "") Then
             MsgBox("Please Enter a Numeric Value to Change the Remote #2 Serial Number.")
 
-        ElseIf Not IsNumeric(txtNewRem2SerialNum.Text) Then
+        ElseIf Not IsNumeric(txtNewRem2SerialNum.Text) OrElse Val(txtNewRem2SerialNum.Text) < 0 OrElse Val(txtNewRem2SerialNum.Text) > 65535 Then
             MsgBox("Please Enter a Numeric Value to Change the Remote #2 Serial Number.")
             txtNewRem2SerialNum.Text = ""
 
@@ -131,7 +130,7 @@ Partial Public Class EC20Diagnostics
         ElseIf (txtNewRem3SerialNum.Text = "") Then
             MsgBox("Please Enter a Numeric Value to Change the Remote #3 Serial Number.")
 
-        ElseIf Not IsNumeric(txtNewRem3SerialNum.Text) Then
+        ElseIf Not IsNumeric(txtNewRem3SerialNum.Text) OrElse Val(txtNewRem3SerialNum.Text) < 0 OrElse Val(txtNewRem3SerialNum.Text) > 65535 Then
             MsgBox("Please Enter a Numeric Value to Change the Remote #3 Serial Number.")
             txtNewRem3SerialNum.Text = ""
 

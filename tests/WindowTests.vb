@@ -48,10 +48,12 @@ Public Class WindowTests
             window.EngineState.Text = "Idle"
             entry.Box.Text = ""
             Assert.StartsWith("Please Enter a Numeric Value to Change the " & entry.Name, Messages(Sub() entry.Button.PerformClick()).Single())
-            entry.Box.Text = "12a"
-            Assert.Single(Messages(Sub() entry.Button.PerformClick()))
-            Assert.Equal("", entry.Box.Text)
-            Assert.Equal(0, window.outgoing_command_waiting)
+            For Each typed In {"12a", "-1", "65536"}
+                entry.Box.Text = typed
+                Assert.Single(Messages(Sub() entry.Button.PerformClick()))
+                Assert.Equal("", entry.Box.Text)
+                Assert.Equal(0, window.outgoing_command_waiting)
+            Next
 
             entry.Box.Text = "1000"
             Assert.Empty(Messages(Sub() entry.Button.PerformClick()))
