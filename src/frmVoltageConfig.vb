@@ -130,8 +130,7 @@ Public Class frmVoltageConfig
     Private Sub cmdVoltageConfigSave_Click(sender As System.Object, e As System.EventArgs) Handles cmdVoltageConfigSave.Click
 
 
-        ' If no button is checked, acsensingSystemVoltage and acsensingNumOfPhases keep their
-        ' earlier values, but the save flag and the published byte below are still set.
+        ' If no button is checked, nothing is saved and the dialog stays open.
         If EC20Diagnostics.acsensingGenFreq = Freq50Hz Then 'EC20 is tuned for a 50Hz system.
             If opt50hzVoltageConfig_1.Checked Then '50 Hz 230 Volt Single.
                 EC20Diagnostics.acsensingSystemVoltage = 4 'Tell AC voltage signal program that 230 Volt Single Phase was selected.
@@ -153,11 +152,13 @@ Public Class frmVoltageConfig
                 EC20Diagnostics.acsensingSystemVoltage = 16 'Tell AC voltage signal program that 220 Volt Series Delta 3-Phase  was selected.
                 EC20Diagnostics.acsensingNumOfPhases = 3 'Tell AC voltage signal program that 3 generator phases to be analyzed.
                 EC20Diagnostics.lblGeneratorType.Text = " System Voltage: ???. ECU pending."
+            Else
+                Exit Sub 'No 50 Hz configuration is picked, so nothing is saved.
             End If
         Else 'EC20 is tuned for a 60Hz system because its is a American system default.
             ' Every frequency other than Freq50Hz lands here. For an unknown frequency Save is
             ' disabled at load. For any other value the 60 Hz buttons were disabled and unchecked,
-            ' so no branch below matches.
+            ' so no branch below matches and nothing is saved.
             If opt60hzVoltageConfig_1.Checked Then '60 Hz 120 Volt Single Phase.
                 EC20Diagnostics.acsensingSystemVoltage = 6 'Tell AC voltage signal program that 120 Volt Single Phase was selected.
                 EC20Diagnostics.acsensingNumOfPhases = 1 'Tell AC voltage signal program that 1 generator phase to be analyzed.
@@ -182,6 +183,8 @@ Public Class frmVoltageConfig
                 EC20Diagnostics.acsensingSystemVoltage = 34 'Tell AC voltage signal program that 240 Volt Series Three Phase was selected.
                 EC20Diagnostics.acsensingNumOfPhases = 3 'Tell AC voltage signal program that 3 generator phases to be analyzed.
                 EC20Diagnostics.lblGeneratorType.Text = " System Voltage: "
+            Else
+                Exit Sub 'No 60 Hz configuration is picked, so nothing is saved.
             End If
         End If
         EC20Diagnostics.publicSaveFlag = 1 'Tell Flasher program that all Voltage settings are saved.

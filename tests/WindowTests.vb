@@ -99,6 +99,11 @@ Public Class WindowTests
 
         window.Command1.PerformClick()
         dialog = Global.EC20_Diagnostics.My.MyProject.Forms.frmVoltageConfig
+        Receive(window, 169, 50)
+        dialog.cmdVoltageConfigSave.PerformClick()
+        Assert.True(dialog.Visible)
+        Assert.Equal({30, 0, 0, 2}, {window.acsensingSystemVoltage, window.publicSaveFlag, window.publicByte1, window.acsensingVoltageEnabledConfirmed})
+        Receive(window, 169, 60)
         dialog.opt60hzVoltageConfig_2.Checked = True
         dialog.cmdVoltageConfigSave.PerformClick()
         Assert.False(dialog.Visible)
