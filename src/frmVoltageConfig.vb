@@ -178,11 +178,11 @@ Public Class frmVoltageConfig
             ElseIf opt60hzVoltageConfig_6.Checked Then '60 Hz 120 Volt Parallel Three Phase.
                 EC20Diagnostics.acsensingSystemVoltage = 30 'Tell AC voltage signal program that 120 Volt Parallel Three Phase was selected.
                 EC20Diagnostics.acsensingNumOfPhases = 3 'Tell AC voltage signal program that 3 generator phases to be analyzed.
-                EC20Diagnostics.lblGeneratorType.Text = " System Voltage: "
+                EC20Diagnostics.lblGeneratorType.Text = " System Voltage: ???. ECU pending."
             ElseIf opt60hzVoltageConfig_7.Checked Then '240 Volt Series Delta Three Phase.
                 EC20Diagnostics.acsensingSystemVoltage = 34 'Tell AC voltage signal program that 240 Volt Series Three Phase was selected.
                 EC20Diagnostics.acsensingNumOfPhases = 3 'Tell AC voltage signal program that 3 generator phases to be analyzed.
-                EC20Diagnostics.lblGeneratorType.Text = " System Voltage: "
+                EC20Diagnostics.lblGeneratorType.Text = " System Voltage: ???. ECU pending."
             Else
                 Exit Sub 'No 60 Hz configuration is picked, so nothing is saved.
             End If
