@@ -87,7 +87,7 @@ Partial Public Class EC20Diagnostics
 
 #Region "EC-20 Timing (Must be Converted to 400Hz from 100Hz)"
 
-    Private Declare Function EscapeCommFunction& Lib "kernel32" (ByVal nCid&, ByVal nFunc&)
+    Private Declare Function EscapeCommFunction% Lib "kernel32" (ByVal nCid As IntPtr, ByVal nFunc%)
 
 #End Region
 
