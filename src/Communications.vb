@@ -31,8 +31,7 @@ Module Communications
             If EC20Diagnostics.outgoing_command_num_bytes >= EC20Diagnostics.multiple_bytes - 1 Then
                 ' need to slow down everything - do by outputting arrays of data evry 100ms
 
-                EC20Diagnostics.SerialIndex = EC20Diagnostics.SerialIndex - 1   ' so it is back to normal on exit
-                ' stay the same
+                ' SerialIndex stays the same, so polling goes on where it paused
             Else
                 ' After this reset the Select below sees -1, which matches no case, so the
                 ' clearing tick sends nothing.
