@@ -168,14 +168,14 @@ Partial Public Class EC20Diagnostics
                     End If
                     '   fnd Voltage format (1 = line to line or 0 = line to ground)
                     If (CLng(Data) And &H1) = &H1 Then
-                        acsensingVoltageFormat = 2
+                        acsensingVoltageFormat = LINE_TO_LINE
                         lblVoltageFormat.Text = "Voltage Format: Line to Line."
                     Else
-                        acsensingVoltageFormat = 1
+                        acsensingVoltageFormat = LINE_TO_NEUTRAL
                         lblVoltageFormat.Text = "Voltage Format: Line to Neutral."
                     End If
                     '   fnd acsensingGenFreq 1 = 50 Hz, 2 = 60 Hz
-                    If acsensingGenFreq = 1 Then ' 50 Hz genset
+                    If acsensingGenFreq = Freq50Hz Then ' 50 Hz genset
                         If (CLng(Data) And &HFE) = &H4 Then
                             acsensingSystemVoltage = &H4
                             acsensingNumOfPhases = 1
@@ -196,7 +196,7 @@ Partial Public Class EC20Diagnostics
                             acsensingSystemVoltage = &H10
                             acsensingNumOfPhases = 3
                             lblGeneratorType.Text = "System Voltage: 220V  Series Delta  Three Phase"
-                        Else : acsensingSystemVoltage = &H0
+                        Else : acsensingSystemVoltage = SYSTEM_VOLTAGE_UNKNOWN
                             lblGeneratorType.Text = "System Voltage: Unknown."
                         End If
                     Else 'assume 60 Hz
@@ -225,15 +225,15 @@ Partial Public Class EC20Diagnostics
                             acsensingNumOfPhases = 3
                             lblGeneratorType.Text = "System Voltage: 240V  Series Delta  Three Phase."
                         Else
-                            acsensingSystemVoltage = &H0
+                            acsensingSystemVoltage = SYSTEM_VOLTAGE_UNKNOWN
                             lblGeneratorType.Text = "System Voltage: Unknown."
                         End If
                     End If
                     ' The state reaches 2 only for a recognised system voltage. The format is
                     ' always 1 or 2 after the block above, so it is nonzero here. Only at state 2
                     ' does message 29 show or hide the voltage display.
-                    If acsensingSystemVoltage <> &H0 Then
-                        If acsensingVoltageFormat <> &H0 Then
+                    If acsensingSystemVoltage <> SYSTEM_VOLTAGE_UNKNOWN Then
+                        If acsensingVoltageFormat <> UNKNOWN_VOLTAGE_FORMAT Then
                             acsensingVoltageEnabledConfirmed = 2
                         End If
                     End If
@@ -410,18 +410,18 @@ Partial Public Class EC20Diagnostics
                     ' 30 to the 60 Hz table.
                     If Data = 60 Then
                         FrequencyOption.Text = "60"
-                        acsensingGenFreq = 2
+                        acsensingGenFreq = Freq60Hz
                     ElseIf Data = 50 Then
                         FrequencyOption.Text = "50"
-                        acsensingGenFreq = 1
+                        acsensingGenFreq = Freq50Hz
                     Else
                         FrequencyOption.Text = "Unknown"
-                        acsensingGenFreq = 0
+                        acsensingGenFreq = FREQ_UNKNOWN
                     End If
                 Case 175 'Firmware Checked Version to previous versions of PCinterfavce 1.2.1.424
                     ' Any value but 96 opens a modal box, sets ClosePort and marks the version
                     ' unchecked. Receiving is held up until the box is closed.
-                    If Data <> 96 Then
+                    If Data <> ECU_VERSION Then
                         MsgBox("This version of PC Interface software is not compatable with the loaded version of ECU software" & Chr(13) & "PC Software Version: " & ECU_VERSION & Chr(13) & "Firmware Version: " & Data)
                         ClosePort = True
                         VersionChecked = 0

@@ -3,7 +3,7 @@ Partial Public Class EC20Diagnostics
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' The meaning of this value is set by the code that compares it against controller replies.
+    ''' The firmware check value that message 175 must report for this program to talk to the ECU.
     ''' </summary>
     Const ECU_VERSION As Integer = 96
 
@@ -21,7 +21,7 @@ Partial Public Class EC20Diagnostics
     ''' Together with FREQ_UNKNOWN (0), the frequency codes are 0, 1 and 2. They must stay distinct
     ''' so that an unset frequency is never read as 50Hz or 60Hz.
     ''' </summary>
-    Const Freq60Hz As Integer = 2          'Constant values used in testing
+    Const Freq60Hz As Integer = 2
 
     'Variables to hold Frequency, System Voltage, Voltage Format, and Number of Phases 
     Public Const FREQ_UNKNOWN As Integer = &H0

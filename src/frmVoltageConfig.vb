@@ -115,10 +115,9 @@ Public Class frmVoltageConfig
             opt60hzVoltageConfig_6.Checked = False
             opt60hzVoltageConfig_7.Checked = False
         End If
-        ' Zero here means FREQ_UNKNOWN or UNKNOWN_VOLTAGE_FORMAT. With Save disabled in that case,
-        ' the published byte is never built from a format of 0, which would give the code minus
-        ' one.
-        If EC20Diagnostics.acsensingVoltageFormat = 0 Or EC20Diagnostics.acsensingGenFreq = 0 Then
+        ' Save is disabled for an unknown frequency or format, so the published byte is never built
+        ' from a format of 0, which would give the code minus one.
+        If EC20Diagnostics.acsensingVoltageFormat = UNKNOWN_VOLTAGE_FORMAT Or EC20Diagnostics.acsensingGenFreq = FREQ_UNKNOWN Then
             cmdVoltageConfigSave.Enabled = False 'Disable SAVE button if voltage integrity is not available.
         End If
 

@@ -22,7 +22,7 @@ Module subroutines
         ElseIf EC20Diagnostics.acsensingNumOfPhases = 2 Then
             ' Format 1 means per-phase labels and any other value means line to line. Two-phase
             ' line-to-line shows only one reading, A - B.
-            If EC20Diagnostics.acsensingVoltageFormat = 1 Then
+            If EC20Diagnostics.acsensingVoltageFormat = EC20Diagnostics.LINE_TO_NEUTRAL Then
                 EC20Diagnostics.lblPhaseAVoltage.Text = "Phase A Voltage"
                 EC20Diagnostics.lblPhaseAVoltage.Visible = True
                 EC20Diagnostics.txtPhaseAVoltage.Visible = True
@@ -51,7 +51,7 @@ Module subroutines
             ' Any phase count other than 1 or 2, including 0 or out-of-range values, lands here
             ' and shows all three readings. Format 1 gives Phase A/B/C; otherwise A - B, B - C, C
             ' - A.
-            If EC20Diagnostics.acsensingVoltageFormat = 1 Then
+            If EC20Diagnostics.acsensingVoltageFormat = EC20Diagnostics.LINE_TO_NEUTRAL Then
                 EC20Diagnostics.lblPhaseAVoltage.Text = "Phase A Voltage"
             Else
                 EC20Diagnostics.lblPhaseAVoltage.Text = "A - B Voltage"
@@ -59,7 +59,7 @@ Module subroutines
             EC20Diagnostics.lblPhaseAVoltage.Visible = True
             EC20Diagnostics.txtPhaseAVoltage.Visible = True
             EC20Diagnostics.lblPhaseAVoltageUnit.Visible = True
-            If EC20Diagnostics.acsensingVoltageFormat = 1 Then
+            If EC20Diagnostics.acsensingVoltageFormat = EC20Diagnostics.LINE_TO_NEUTRAL Then
                 EC20Diagnostics.lblPhaseBVoltage.Text = "Phase B Voltage"
             Else
                 EC20Diagnostics.lblPhaseBVoltage.Text = "B - C Voltage"
@@ -67,7 +67,7 @@ Module subroutines
             EC20Diagnostics.lblPhaseBVoltage.Visible = True
             EC20Diagnostics.txtPhaseBVoltage.Visible = True
             EC20Diagnostics.lblPhaseBVoltageUnit.Visible = True
-            If EC20Diagnostics.acsensingVoltageFormat = 1 Then
+            If EC20Diagnostics.acsensingVoltageFormat = EC20Diagnostics.LINE_TO_NEUTRAL Then
                 EC20Diagnostics.lblPhaseCVoltage.Text = "Phase C Voltage"
             Else
                 EC20Diagnostics.lblPhaseCVoltage.Text = "C - A Voltage"
