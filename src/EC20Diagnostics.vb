@@ -100,7 +100,7 @@ Partial Public Class EC20Diagnostics
     ''' On .NET Framework, Encoding.Default is the machine's ANSI code page. Bytes converted to and
     ''' from text here can differ between PCs with different regional settings.
     ''' </summary>
-    Private newCode As System.Text.Encoding = System.Text.Encoding.Default
+    Private PortEncoding As System.Text.Encoding = System.Text.Encoding.Default
 
     ''' <summary>
     ''' InitializeComponent creates every control declared below. Code that touches a control must

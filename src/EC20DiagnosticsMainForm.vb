@@ -299,7 +299,7 @@ CancelPressed:
         Try
             SerialPort1.PortName = ListBox1.SelectedItem
             ' With the default ASCII every byte above 127 that CommTick sends would go out as '?'.
-            SerialPort1.Encoding = newCode
+            SerialPort1.Encoding = PortEncoding
             SerialPort1.Open()
         Catch ex As Exception
             MsgBox("Unable to Open " & ListBox1.SelectedItem & ": " & ex.Message)
