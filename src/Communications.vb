@@ -9,7 +9,7 @@ Module Communications
 
         ' The handler is empty, so any error, such as a Write that throws, just ends this tick.
         ' Counters already changed before the error keep their new values.
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrC
 
         ' This is counted before any write, so ticks whose write fails still count toward the
         ' timeout. After more than 100 ticks, about 10 seconds, this routine only sets ClosePort
@@ -327,7 +327,7 @@ Module Communications
         End If
         Exit Sub
 
-Err_Renamed:
+ErrC:
 
     End Sub
 
