@@ -25,47 +25,47 @@ Partial Public Class EC20Diagnostics
             ' Reset before any decoding, so every message counts, including one that leaves early
             ' at message 30.
             CommCount = 0
-            id = Val(sData(0))  ' Check for SPN and ASCII data and set flags and store data
+            id = sData(0)  ' Check for SPN and ASCII data and set flags and store data
 
             ' Ids 1 to 63 and 160 to 191 carry an unsigned 32-bit little-endian value in bytes 1
             ' to 4. For example, bytes 10 27 00 00 hex give 10000. For other ids Data stays 0.
-            If ((id >= 1 And id < 64) Or (id >= 160 And id < 192)) Then Data = ((Val(sData(4)) * 256 + Val(sData(3))) * 256 + Val(sData(2))) * 256 + Val(sData(1))
+            If ((id >= 1 And id < 64) Or (id >= 160 And id < 192)) Then Data = ((CDbl(sData(4)) * 256 + sData(3)) * 256 + sData(2)) * 256 + sData(1)
 
             ' This branch covers 64 to 68 and 71 and reads bytes 1 to 5. Ids 69, 70 and 72 to 77
             ' are handled by the branches below.
             If ((id >= 64 And id <= 68) Or id = 71) Then
-                iData1 = Val(sData(1))
-                iData = Val(sData(3)) * 256 : iData = iData + Val(sData(2))
+                iData1 = sData(1)
+                iData = sData(3) * 256 : iData = iData + sData(2)
                 ' Two's complement on 16 bits: 65534 (FFFE hex) becomes -2.
                 If iData >= 32768 Then iData = iData - 65536
-                iData0 = Val(sData(5)) * 256 : iData0 = iData0 + Val(sData(4))
+                iData0 = sData(5) * 256 : iData0 = iData0 + sData(4)
                 If iData0 >= 32768 Then iData0 = iData0 - 65536
             ElseIf id = 67 Then
-                iData1 = Val(sData(1))
-                iData2 = Val(sData(3)) * 256 : iData2 = iData2 + Val(sData(2))
-                iData0 = Val(sData(5)) * 256 : iData0 = iData0 + Val(sData(4))
+                iData1 = sData(1)
+                iData2 = sData(3) * 256 : iData2 = iData2 + sData(2)
+                iData0 = sData(5) * 256 : iData0 = iData0 + sData(4)
                 If iData0 >= 32768 Then iData0 = iData0 - 65536
             ElseIf id = 68 Then
-                iData1 = Val(sData(1))
-                b1 = Val(sData(2))
-                iData0 = Val(sData(5)) * 256 : iData0 = iData0 + Val(sData(4))
+                iData1 = sData(1)
+                b1 = sData(2)
+                iData0 = sData(5) * 256 : iData0 = iData0 + sData(4)
                 ' Only bytes 2, 4 and 5 are read here. Byte 3 is not used.
                 If iData0 >= 32768 Then iData0 = iData0 - 65536
             ElseIf id = 69 Or id = 70 Then
                 'PGN 65350-51 locating device of Melmeren to prevent movement of stationary genset
-                iData1 = Val(sData(1))
+                iData1 = sData(1)
                 ' b0 is kept unsigned, from 0 to 65535.
-                b0 = Val(sData(3)) * 256 : b0 = b0 + Val(sData(2))
-                iData = Val(sData(5)) * 256 : iData = iData + Val(sData(4))
+                b0 = sData(3) * 256 : b0 = b0 + sData(2)
+                iData = sData(5) * 256 : iData = iData + sData(4)
                 If iData >= 32768 Then iData = iData - 65536
             ElseIf id = 72 Or id = 74 Or id = 75 Or id = 76 Or id = 77 Then
-                iData1 = Val(sData(1))
+                iData1 = sData(1)
 
-                iData = Val(sData(3)) * 256 : iData = iData + Val(sData(2))
+                iData = sData(3) * 256 : iData = iData + sData(2)
                 If iData >= 32768 Then iData = iData - 65536
 
                 ' iData2 is kept unsigned, unlike iData.
-                iData2 = Val(sData(5)) * 256 : iData2 = iData2 + Val(sData(4))
+                iData2 = sData(5) * 256 : iData2 = iData2 + sData(4)
             End If
 
             Select Case id
